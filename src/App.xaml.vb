@@ -1,0 +1,53 @@
+Imports System.Windows
+Imports System.Windows.Controls
+Imports System.Windows.Media.Animation
+Imports System.Windows.Browser
+
+Public Partial Class App
+    Inherits Application
+
+    Public Sub New()
+
+        Me.InitializeComponent()
+
+    End Sub
+
+    Private Sub Application_Startup(ByVal o As Object, ByVal e As StartupEventArgs) Handles Me.Startup
+        RootVisual = New MainPage()
+
+    End Sub
+
+    Private Sub Application_Exit(ByVal o As Object, ByVal e As EventArgs) Handles Me.Exit
+
+    End Sub
+
+    Private Sub Application_UnhandledException(ByVal sender As Object, ByVal e As ApplicationUnhandledExceptionEventArgs) Handles Me.UnhandledException
+        ' If the app is running outside of the debugger then report the exception using
+        ' the browser's exception mechanism. On IE this will display it a yellow alert 
+        ' icon in the status bar and Firefox will display a script error.
+        If Not System.Diagnostics.Debugger.IsAttached Then
+
+            ' NOTE: This will allow the application to continue running after an exception has been thrown
+            ' but not handled. 
+            ' For production applications this error handling should be replaced with something that will 
+            ' report the error to the website and stop the application.
+            e.Handled = True
+            ' Handled is set before the report is queued, so the application keeps running. The
+            ' report itself runs later on the UI dispatcher, after this handler returns.
+            Deployment.Current.Dispatcher.BeginInvoke(New Action(Of ApplicationUnhandledExceptionEventArgs)(AddressOf ReportErrorToDOM), e)
+        End If
+    End Sub
+
+    Private Sub ReportErrorToDOM(ByVal e As ApplicationUnhandledExceptionEventArgs)
+        ' Any failure while reporting is ignored.
+        Try
+            Dim errorMsg As String = e.ExceptionObject.Message + e.ExceptionObject.StackTrace
+            ' Double quotes become single quotes and CR-LF pairs become \n, because the text is
+            ' placed inside a double-quoted JavaScript string passed to Eval.
+            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10), "\n")
+
+            HtmlPage.Window.Eval("throw new Error(""Unhandled Error in Silverlight Application " + errorMsg + """);")
+        Catch
+        End Try
+    End Sub
+End Class
