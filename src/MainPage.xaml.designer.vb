@@ -76,4 +76,16 @@ Partial Public Class MainPage
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
     Friend WithEvents Button1 As Global.System.Windows.Controls.Button
+
+    Public Sub InitializeComponent()
+        Global.System.Windows.Application.LoadComponent(Me, New Global.System.Uri("/SilverlightApplication3;component/MainPage.xaml", Global.System.UriKind.Relative))
+        Me.MasterControl = CType(Me.FindName("MasterControl"), Global.System.Windows.Controls.Border)
+        Me.DetailsControl = CType(Me.FindName("DetailsControl"), Global.System.Windows.Controls.Border)
+        Me.Calendar1 = CType(Me.FindName("Calendar1"), Global.System.Windows.Controls.Calendar)
+        Me.Slider1 = CType(Me.FindName("Slider1"), Global.System.Windows.Controls.Slider)
+        Me.Slider2 = CType(Me.FindName("Slider2"), Global.System.Windows.Controls.Slider)
+        Me.TextBox1 = CType(Me.FindName("TextBox1"), Global.System.Windows.Controls.TextBox)
+        Me.TextBox2 = CType(Me.FindName("TextBox2"), Global.System.Windows.Controls.TextBox)
+        Me.Button1 = CType(Me.FindName("Button1"), Global.System.Windows.Controls.Button)
+    End Sub
 End Class
