@@ -49,7 +49,7 @@ Public Partial Class MainPage
 
     End Sub
 
-    Public Sub AzioneTimer(o As Object, sender As EventArgs)
+    Public Sub AzioneTimer(sender As Object, e As EventArgs)
         ' At 100 ms per tick this adds 400 degrees per second around X.
         PianoProiezione.RotationX = PianoProiezione.RotationX + 40
 
