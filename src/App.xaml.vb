@@ -44,7 +44,7 @@ Public Partial Class App
             Dim errorMsg As String = e.ExceptionObject.Message + e.ExceptionObject.StackTrace
             ' Double quotes become single quotes and CR-LF pairs become \n, because the text is
             ' placed inside a double-quoted JavaScript string passed to Eval.
-            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10), "\n")
+            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(vbCrLf, "\n")
 
             HtmlPage.Window.Eval("throw new Error(""Unhandled Error in Silverlight Application " + errorMsg + """);")
         Catch
